@@ -231,7 +231,7 @@ Public Class CHomeConfig
 
                                         'CWC (special case) we order the pages by name
                                         If (PluginGuid = GUID_CWELCOMECENTER_PLUGIN) Then
-                                            Dim aComparer As New PageNameComparer()
+                                            Dim aComparer As New SeqStringComparer()
                                             System.Array.Sort(Pages, aComparer)
                                         End If
 
