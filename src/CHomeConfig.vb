@@ -144,7 +144,7 @@ Public Class CHomeConfig
                                     End If
 
                                     'check visibility and ordering
-                                    Index = Array.IndexOf(OrderedPlugins, Plugins(PluginIndex), OrderedPlugins.GetLowerBound(0), OrderedPlugins.Length)
+                                    Index = Array.FindIndex(OrderedPlugins, Function(name) String.Compare(name, Plugins(PluginIndex), True) = 0)
                                     If Index >= 0 Then
                                         'plugin is visible
                                         PluginRow.Item("Order") = Index
@@ -253,7 +253,7 @@ Public Class CHomeConfig
                                                             ' Only subkeys listed in the Pages value are
                                                             ' visible. Their position in that list is their
                                                             ' Order for non-CWC plugins.
-                                                            Index = Array.IndexOf(OrderedPages, Pages(PageIndex), OrderedPages.GetLowerBound(0), OrderedPages.Length)
+                                                            Index = Array.FindIndex(OrderedPages, Function(name) String.Compare(name, Pages(PageIndex), True) = 0)
                                                             If (Index >= 0) Then
                                                                 'page is visible
                                                                 PageRow.Item("Visible") = True
@@ -468,9 +468,8 @@ Public Class CHomeConfig
                                                 If Not (regPageKey Is Nothing) Then
                                                     Try
                                                         regPageKey.SetValue("GUID", PageRows(PageIndex).Item("GUID"))
-                                                        ' Registry value names ignore case, so this is the
-                                                        ' same value that loading reads as "TitleText".
-                                                        regPageKey.SetValue("TITLETEXT", PageRows(PageIndex).Item("PageTitle"))
+                                                        ' Written under the name that loading reads.
+                                                        regPageKey.SetValue("TitleText", PageRows(PageIndex).Item("PageTitle"))
                                                         regPageKey.SetValue("TEXT1", PageRows(PageIndex).Item("Text_1"))
                                                         If Not IsDBNull(PageRows(PageIndex).Item("Text_2")) Then
                                                             regPageKey.SetValue("TEXT2", PageRows(PageIndex).Item("Text_2"))

@@ -69,6 +69,8 @@ Module Commun
     Public Function StartMenuFolder() As String
         Dim result As String
         result = System.Environment.GetFolderPath(System.Environment.SpecialFolder.StartMenu)
+        ' Where the platform names no Start Menu folder, the phone's own is used.
+        If result.Length = 0 Then result = "\Windows\Start Menu"
         Return result
     End Function
 
