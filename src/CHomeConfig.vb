@@ -374,7 +374,7 @@ Public Class CHomeConfig
                 'Delete Plugin lines
                 PluginRows = DataTablePlugins.Select("NOT (PluginName IS NULL)", "Order", DataViewRowState.Deleted)
                 For PluginIndex = 0 To PluginRows.Length - 1
-                    regPluginsKey.DeleteSubKey(CStr(PluginRows(PluginIndex).Item("PluginName", DataRowVersion.Original)), False)
+                    regPluginsKey.DeleteSubKeyTree(CStr(PluginRows(PluginIndex).Item("PluginName", DataRowVersion.Original)), False)
                 Next
 
                 'Update existing and add inserted lines
