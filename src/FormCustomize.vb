@@ -527,18 +527,12 @@ Public Class FormCustomize
             If pageName.Length > 0 Then
                 row = m_CHomeConfig.DataTablePages.NewRow()
                 arr = Split(m_Clipboard, vbTab)
-                'set data
-                Me.CheckBoxVisible.Checked = arr(0) = "1"
-                Me.TextBoxPageTitle.Text = arr(1)
-                Me.TextBoxText_1.Text = arr(2)
-                Me.TextBoxText_2.Text = arr(3)
-                Me.TextBoxActionUrl.Text = arr(4)
-                Me.TextBoxSoftkey2Text.Text = arr(5)
-                Me.TextBoxSoftkey2Url.Text = arr(6)
-                Me.TextBoxPicture.Text = arr(7)
+                ' The fields still belong to the current page, which the selection change below
+                ' saves before it loads the new row into them.
                 'save datarow
                 row("PluginName") = m_PluginName
                 row("PageName") = pageName
+                row("GUID") = "{2F710F22-9F19-43fa-8F35-9927D246B078}"
                 row("Visible") = arr(0) = "1"
                 row("Order") = 5000 + Me.ComboBoxPage.Items.Count
                 row("PageTitle") = arr(1)
