@@ -37,7 +37,7 @@ Namespace Microsoft.WindowsMobile.Forms
         Public SelectedProperty As ContactProperty
         Public SelectedPropertyValue As String
 
-        Private ReadOnly m_Folder As String = IO.Path.GetDirectoryName(GetType(ChooseContactDialog).Assembly.Location)
+        Private ReadOnly m_Folder As String = AppDomain.CurrentDomain.BaseDirectory
         Friend WithEvents ListViewContacts As New ListView
 
         Public Sub New()
