@@ -62,9 +62,9 @@ Friend Module TestHelper
         Page(welcome, "page2", CUSTOM, "Mail")
         Page(welcome, "page3", CUSTOM, "Music")
         Page(welcome, "page10", CUSTOM, "Internet")
-        For Each file As String In {"Start Menu\Programs\Calculator.lnk", "Start Menu\Calendar.lnk"}
-            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName("/Windows/" & file.Replace("\", "/")))
-            IO.File.WriteAllText("/Windows/" & file.Replace("\", "/"), "22#\Windows\" & IO.Path.GetFileNameWithoutExtension(file) & ".exe")
+        For Each file As String In {"/Windows/Start Menu/Programs/Calculator.lnk", "/Windows/Start Menu/Calendar.lnk"}
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+            IO.File.WriteAllText(file, "22#\Windows\" & IO.Path.GetFileNameWithoutExtension(file) & ".exe")
         Next
         IO.Directory.CreateDirectory("/Windows/Favorites")
         IO.File.WriteAllText("/Windows/Favorites/Example.url", "[InternetShortcut]" & vbCrLf & "URL=http://www.example.com/" & vbCrLf)
