@@ -299,7 +299,14 @@ Public Class FormSettings
         ' = 2, so Order becomes Order(2) + 1 and the item moves to index 3.
         If I <> item.Index Then
             'Order
-            CType(item.Tag, DataRow).Item("Order") = CType(ListViewPlugins.Items(I).Tag, DataRow).Item("Order") + 1
+            If ListViewPlugins.Items(I).ForeColor.ToArgb = SystemColors.GrayText.ToArgb Then
+                ' The walk ended on a hidden row at index 0: no plugin is visible, so the item
+                ' becomes the first one.
+                CType(item.Tag, DataRow).Item("Order") = 0
+                I = -1
+            Else
+                CType(item.Tag, DataRow).Item("Order") = CType(ListViewPlugins.Items(I).Tag, DataRow).Item("Order") + 1
+            End If
 
             'Move the item to his new place
             ListViewPlugins.Items.RemoveAt(item.Index)
@@ -327,12 +334,13 @@ Public Class FormSettings
         I = item.Index
         iLoop = I
         ' This walks down over visible rows (WindowText or Red) to the first hidden row, or stops
-        ' at the last index.
+        ' at the last index. Stopped on a visible last row, the item goes after it.
         Do While (I < ListViewPlugins.Items.Count - 1) And _
             ((ListViewPlugins.Items(I).ForeColor.ToArgb = SystemColors.WindowText.ToArgb) Or _
              (ListViewPlugins.Items(I).ForeColor.ToArgb = Color.Red.ToArgb))
             I = I + 1
         Loop
+        If ListViewPlugins.Items(I).ForeColor.ToArgb <> SystemColors.GrayText.ToArgb Then I = I + 1
 
         item.ForeColor = SystemColors.GrayText
         CType(item.Tag, DataRow).Item("Visible") = False

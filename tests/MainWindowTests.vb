@@ -33,6 +33,20 @@ Public Class MainWindowTests
             Assert.Equal(SystemColors.WindowText.ToArgb, Item(form, "testui").ForeColor.ToArgb)
             Assert.True(CBool(CType(Item(form, "testui").Tag, DataRow)("Visible")))
         End Using
+        ' With every plugin visible the hidden one goes last; with every plugin hidden the shown one goes first.
+        Key("SOFTWARE\Microsoft\CHome", "Plugins", "welcomecenter;clock;settings;callhistory;messaging;testui")
+        Using form As FormSettings = Start()
+            Selects(form, "clock")
+            form.MenuItemAction.PerformClick()
+            Assert.Equal({"welcomecenter", "settings", "callhistory", "messaging", "testui", "clock"}, Names(form.ListViewPlugins))
+        End Using
+        Key("SOFTWARE\Microsoft\CHome", "Plugins", "")
+        Using form As FormSettings = Start()
+            Selects(form, "settings")
+            form.MenuItemAction.PerformClick()
+            Assert.Equal({"settings", "callhistory", "clock", "messaging", "testui", "welcomecenter"}, Names(form.ListViewPlugins))
+            Assert.Equal(0, CType(Item(form, "settings").Tag, DataRow)("Order"))
+        End Using
     End Sub
 
     <Fact>
