@@ -155,9 +155,13 @@ Public Class CHomeConfig
                                         PluginRow.Item("Visible") = False
                                     End If
                                     'special case for edition neo: CWC disabled setting is in Security/CHome (Write-protected)
+                                    ' Where Security/CHome has no key for it, its SOFTWARE key is read instead.
                                     If (m_Edition = CHomeEdition.Neo) And (PluginGuid = GUID_CWELCOMECENTER_PLUGIN) Then
-                                        regPageSecKey.Close()
-                                        regPageSecKey = regPluginsSecKey.OpenSubKey(Plugins(PluginIndex), False)
+                                        rk = regPluginsSecKey.OpenSubKey(Plugins(PluginIndex), False)
+                                        If Not rk Is Nothing Then
+                                            regPageSecKey.Close()
+                                            regPageSecKey = rk
+                                        End If
                                     End If
 
                                     'load "disable plugin" setting
@@ -316,6 +320,9 @@ Public Class CHomeConfig
             regPluginsKey.Close()
             regPluginsSecKey.Close()
 
+        Else
+            If Not regPluginsKey Is Nothing Then regPluginsKey.Close()
+            If Not regPluginsSecKey Is Nothing Then regPluginsSecKey.Close()
         End If
         ' After this every loaded row is Unchanged. Saving then rewrites page values only for rows
         ' the user added or modified.

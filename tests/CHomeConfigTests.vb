@@ -20,6 +20,11 @@ Public Class CHomeConfigTests
         Dim welcome As DataRow = Row(Load().DataTablePlugins, "welcomecenter")
         Assert.Equal("Welcome", welcome("CollapsedTitle"))
         Assert.Equal(False, welcome("Disabled"))
+        ' Without its key in Security\CHome, the welcome center and every other plugin still load.
+        Registry.LocalMachine.DeleteSubKeyTree("Security\CHome\welcomecenter")
+        Dim plugins As DataTable = Nothing
+        Answering(Sub() plugins = Load().DataTablePlugins)
+        Assert.Equal(6, plugins.Rows.Count)
     End Sub
 
     <Fact>
