@@ -74,6 +74,7 @@ Partial Class FormPageOrder
         Me.ListViewPages.FullRowSelect = True
         Me.ListViewPages.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
         Me.ListViewPages.Location = New System.Drawing.Point(0, 0)
+        Me.ListViewPages.MultiSelect = False
         Me.ListViewPages.Name = "ListViewPages"
         Me.ListViewPages.Size = New System.Drawing.Size(320, 186)
         Me.ListViewPages.TabIndex = 1

@@ -80,12 +80,12 @@ Public Class FormPageOrder
         For i = 0 To ListViewPages.Items.Count - 1
             dataRow1 = CType(ListViewPages.Items(i).Tag, DataRow)
             ' For the page-select plugin each list item's text stays fixed and only the rows moved
-            ' between items. Each row takes the PageName and Order of the slot it now sits in,
-            ' swapping with the row holding that name. This relies on page names being unique. The
-            ' GUID comparison is case-sensitive.
+            ' between items. Each swap gives the partner row the PageName and Order of the slot it
+            ' sits in; the swaps repeat until this slot's row has its own. This relies on page names
+            ' being unique. The GUID comparison is case-sensitive.
             If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
                 ' Plugin: Page select
-                If dataRow1("PageName") <> ListViewPages.Items(i).Text Then
+                Do While dataRow1("PageName") <> ListViewPages.Items(i).Text
                     ' The order of the page changed => swap the two pages
                     Dim j As Integer = Me.FindItemText(ListViewPages, dataRow1("PageName"))
                     If j >= 0 Then
@@ -101,7 +101,7 @@ Public Class FormPageOrder
                         dataRow1("Order") = dataRow2("Order")
                         dataRow2("Order") = intBuf
                     End If
-                End If
+                Loop
             Else
                 ' Plugin: not page select
                 dataRow1("Order") = i

@@ -123,11 +123,13 @@ Public Class CustomizeTests
     <Fact>
     Public Sub PageOrderKeepsTheOrderOnDoneAndNotOnCancel()
         WriteDevice()
-        Dim moveDown As Func(Of String, Func(Of Form, Boolean)) =
-            Function(button) Session(Of FormPageOrder)(Sub(o)
-                                                           o.MenuItemMoveDown.PerformClick()
-                                                           Click(o, button)
-                                                       End Sub)
+        Dim moveDown As Func(Of String, Integer, Func(Of Form, Boolean)) =
+            Function(button, places) Session(Of FormPageOrder)(Sub(o)
+                                                                   For n As Integer = 1 To places
+                                                                       o.MenuItemMoveDown.PerformClick()
+                                                                   Next
+                                                                   Click(o, button)
+                                                               End Sub)
         Using form As FormSettings = Start()
             ' The welcome center's pages keep their names, and their contents trade places.
             Customize(form, "welcomecenter", Sub(c)
@@ -136,11 +138,18 @@ Public Class CustomizeTests
                                                  c.MenuItemOrder.PerformClick()
                                                  c.ComboBoxPage.SelectedItem = "page2"
                                                  Assert.Equal("Welcome", c.TextBoxPageTitle.Text)
-                                             End Sub, moveDown("Done"), moveDown("Cancel"))
+                                             End Sub, moveDown("Done", 1), moveDown("Cancel", 1))
+            Customize(form, "welcomecenter", Sub(c)
+                                                 c.MenuItemOrder.PerformClick()
+                                                 Assert.Equal({"Welcome", "Music", "Internet", "Mail"}, Pages(c).Select(Function(p)
+                                                                                                                           c.ComboBoxPage.SelectedItem = p
+                                                                                                                           Return c.TextBoxPageTitle.Text
+                                                                                                                       End Function).ToArray())
+                                             End Sub, moveDown("Done", 3))
             Customize(form, "settings", Sub(c)
                                             c.MenuItemOrder.PerformClick()
                                             Assert.Equal({"general", "mysettings", "hiddenpage"}, Pages(c))
-                                        End Sub, moveDown("Done"))
+                                        End Sub, moveDown("Done", 1))
         End Using
     End Sub
 
