@@ -309,7 +309,7 @@ Public Class FormCustomize
                 rows(0)("Visible") = Me.CheckBoxVisible.Checked
                 rows(0)("PageTitle") = Me.TextBoxPageTitle.Text
                 rows(0)("Text_1") = Me.TextBoxText_1.Text
-                If Me.TextBoxText_2.Enabled Then
+                If Not Me.TextBoxText_2.ReadOnly Then
                     rows(0)("Text_2") = Me.TextBoxText_2.Text
                 Else
                     rows(0)("Text_2") = System.DBNull.Value
@@ -347,7 +347,8 @@ Public Class FormCustomize
                 ElseIf Me.TextBoxPluginIcons.Text <> rows(0)("IconPaths") Then
                     rows(0)("IconPaths") = Me.TextBoxPluginIcons.Text
                 End If
-                If CheckBoxDisablePageCounter.Checked <> rows(0)("DisablePageCounter") Then
+                ' A DBNull flag was shown as unchecked.
+                If CheckBoxDisablePageCounter.Checked <> (Not IsDBNull(rows(0)("DisablePageCounter")) AndAlso rows(0)("DisablePageCounter")) Then
                     rows(0)("DisablePageCounter") = Me.CheckBoxDisablePageCounter.Checked
                 End If
             End If

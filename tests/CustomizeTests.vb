@@ -24,8 +24,12 @@ Public Class CustomizeTests
     <Fact>
     Public Sub PageEditsAreKeptAcrossPagesAndReachTheRegistryOnSave()
         WriteDevice()
+        Using page1 As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Security\CHome\welcomecenter\page1", True)
+            page1.DeleteValue("TEXT2")
+        End Using
         Using form As FormSettings = Start()
             Customize(form, "welcomecenter", Sub(c)
+                                                 c.TextBoxText_1.Text = "No second text"
                                                  c.ComboBoxPage.SelectedItem = "page2"
                                                  c.TextBoxPageTitle.Text = "Edited"
                                                  c.ComboBoxPage.SelectedItem = "page1"
@@ -39,11 +43,14 @@ Public Class CustomizeTests
         End Using
         Assert.Equal("Edited", Value("Security\CHome\welcomecenter\page2", "TitleText"))
         Assert.Equal("Kept on Done", Value("Security\CHome\welcomecenter\page10", "TEXT1"))
+        Assert.Null(Value("Security\CHome\welcomecenter\page1", "TEXT2"))
     End Sub
 
     <Fact>
     Public Sub OnlyTheWelcomeCenterKeepsItsCollapsedTitleIconsAndPageCounter()
         WriteDevice()
+        ' A page counter value other than 0 or 1 loads as unset.
+        Key("Security\CHome\welcomecenter", "DisablePageCounter", 2)
         Using form As FormSettings = Start()
             Customize(form, "welcomecenter", Sub(c)
                                                  c.TextBoxCollapsedTitle.Text = "Hello"
