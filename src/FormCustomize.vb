@@ -63,7 +63,7 @@ Public Class FormCustomize
         ' The "/" yields a Double, which is rounded when assigned to the Integer. For example,
         ' with width 310, label 88 and a metric of 13, the result is 310 - 88 - 6.5 = 215.5, which
         ' becomes 216.
-        newWidth = Me.ClientSize.Width - Me.LabelCollapsedTitle.Width - Win32API.GetSystemMetrics(2) / 2
+        newWidth = Me.ClientSize.Width - Me.LabelCollapsedTitle.Width - Win32API.GetSystemMetrics(Win32API.SM_CXVSCROLL) / 2
         Me.TextBoxCollapsedTitle.Width = newWidth
         Me.ComboBoxPage.Width = newWidth
         Me.TextBoxPageTitle.Width = newWidth

@@ -188,10 +188,10 @@ Public Class FormPageOrder
 
     Private Sub FormPageOrder_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Resize
         ListViewPages.Width = Me.ClientSize.Width
-        ' Each column gets half the width left after the vertical scroll bar (system metric 2) and
-        ' two borders. For example, (320 - 13 - 2) / 2 = 152.5 is rounded to even, giving 152.
-        ColumnHeaderPage.Width = ((Me.ClientSize.Width - Win32API.GetSystemMetrics(2)) - SystemInformation.BorderSize.Width * 2) / 2
-        ColumnHeaderText1.Width = ((Me.ClientSize.Width - Win32API.GetSystemMetrics(2)) - SystemInformation.BorderSize.Width * 2) / 2
+        ' Each column gets half the width left after the vertical scroll bar and two borders. For
+        ' example, (320 - 13 - 2) / 2 = 152.5 is rounded to even, giving 152.
+        ColumnHeaderPage.Width = ((Me.ClientSize.Width - Win32API.GetSystemMetrics(Win32API.SM_CXVSCROLL)) - SystemInformation.BorderSize.Width * 2) / 2
+        ColumnHeaderText1.Width = ((Me.ClientSize.Width - Win32API.GetSystemMetrics(Win32API.SM_CXVSCROLL)) - SystemInformation.BorderSize.Width * 2) / 2
     End Sub
 
     ''' <summary>

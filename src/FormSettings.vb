@@ -251,7 +251,7 @@ Public Class FormSettings
         ' The name column takes the client width minus the marker column, a vertical scrollbar
         ' width and both borders, so the two columns fit without horizontal scrolling.
         ColumnHeaderPlugin.Width = Me.ClientSize.Width - ColumnHeaderCustomizable.Width - _
-                                   Win32API.GetSystemMetrics(Win32API.GetSystemMetricsMetric.SM_CXSCROLL) - _
+                                   Win32API.GetSystemMetrics(Win32API.SM_CXVSCROLL) - _
                                    SystemInformation.BorderSize.Width * 2
     End Sub
 

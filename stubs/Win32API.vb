@@ -6,10 +6,6 @@ Public Module Win32API
 
     Public Const SM_CXVSCROLL As Integer = 2
 
-    Public Enum GetSystemMetricsMetric
-        SM_CXSCROLL = SM_CXVSCROLL
-    End Enum
-
     Public Function GetSystemMetrics(ByVal nIndex As Integer) As Integer
         If nIndex = SM_CXVSCROLL Then Return SystemInformation.VerticalScrollBarWidth
         Return 0
