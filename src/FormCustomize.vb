@@ -169,7 +169,7 @@ Public Class FormCustomize
 
         ' For the plugin with this GUID, the collapsed title stays read-only and the page counter
         ' setting is locked. With no pages at all, every plugin-level field is locked.
-        If m_PluginGuid = "{1DE8DD6B-D74D-4d2e-A8C3-72439F2B8402}" Then
+        If m_PluginGuid = CHomeConfig.GUID_SETTINGS_PLUGIN Then
             Me.TextBoxCollapsedTitle.ReadOnly = True
             Me.CheckBoxVisible.Enabled = True
             Me.CheckBoxDisablePageCounter.Enabled = False
@@ -185,10 +185,10 @@ Public Class FormCustomize
             Me.CheckBoxDisablePageCounter.Enabled = True
         End If
 
-        ' Copy, Delete, Template and Reload are only offered for pages whose row GUID equals this
-        ' literal. Paste also needs a non-empty clipboard. Paste As New needs only the clipboard,
-        ' and Order needs only a selected page.
-        Me.MenuItemCopy.Enabled = pageName.Length > 0 And pageGuid = "{2F710F22-9F19-43fa-8F35-9927D246B078}"
+        ' Copy, Delete, Template and Reload are only offered for custom pages. Paste also needs a
+        ' non-empty clipboard. Paste As New needs only the clipboard, and Order needs only a
+        ' selected page.
+        Me.MenuItemCopy.Enabled = pageName.Length > 0 And pageGuid = CHomeConfig.GUID_CUSTOM_PAGE
         Me.MenuItemDelete.Enabled = Me.MenuItemCopy.Enabled
         Me.MenuItemPaste.Enabled = Me.MenuItemCopy.Enabled And m_Clipboard.Length > 0
         Me.MenuItemPasteAsNew.Enabled = m_Clipboard.Length > 0
@@ -325,7 +325,7 @@ Public Class FormCustomize
         If rows.Length > 0 Then
             ' Plugin-level fields are only written back for the plugin with this GUID. For any
             ' other plugin, edits to these boxes are not stored.
-            If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
+            If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
                 If Me.TextBoxCollapsedTitle.Text <> Commun.DbCheckNullString(rows(0)("CollapsedTitle")) Then
                     rows(0)("CollapsedTitle") = Me.TextBoxCollapsedTitle.Text
                 End If
@@ -399,7 +399,7 @@ Public Class FormCustomize
 
         result = MessageBox.Show("Create a new page?", "New page", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If result = Windows.Forms.DialogResult.Yes Then
-            If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
+            If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
                 If Me.ComboBoxPage.Items.Count > 0 Then
                     pageName = Me.ComboBoxPage.Items(Me.ComboBoxPage.Items.Count - 1)
                     ' Takes the last listed name, drops the leading "Page" and adds one, so
@@ -416,7 +416,7 @@ Public Class FormCustomize
                 row = m_CHomeConfig.DataTablePages.NewRow()
                 row("PluginName") = m_PluginName
                 row("PageName") = pageName
-                row("GUID") = "{2F710F22-9F19-43fa-8F35-9927D246B078}"
+                row("GUID") = CHomeConfig.GUID_CUSTOM_PAGE
                 row("Visible") = True
                 ' Order is 5000 plus the current page count, so with three pages the new row gets
                 ' 5003.
@@ -515,7 +515,7 @@ Public Class FormCustomize
 
         result = MessageBox.Show("Paste data into a new page?", "Paste as new", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If result = Windows.Forms.DialogResult.Yes Then
-            If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
+            If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
                 If Me.ComboBoxPage.Items.Count > 0 Then
                     pageName = Me.ComboBoxPage.Items(Me.ComboBoxPage.Items.Count - 1)
                     pageName = "Page" & CInt(pageName.Substring("Page".Length)) + 1
@@ -533,7 +533,7 @@ Public Class FormCustomize
                 'save datarow
                 row("PluginName") = m_PluginName
                 row("PageName") = pageName
-                row("GUID") = "{2F710F22-9F19-43fa-8F35-9927D246B078}"
+                row("GUID") = CHomeConfig.GUID_CUSTOM_PAGE
                 row("Visible") = arr(0) = "1"
                 row("Order") = 5000 + Me.ComboBoxPage.Items.Count
                 row("PageTitle") = arr(1)
@@ -560,7 +560,7 @@ Public Class FormCustomize
         ' After a successful reorder, the plugin with this GUID only reloads the current page.
         ' Other plugins rebuild the list and reselect m_PageName.
         If dlg.Execute(m_PluginName, m_PageName, m_CHomeConfig) Then
-            If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
+            If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
                 LoadPage(m_PageName)
             Else
                 LoadPages(m_PageName)

@@ -83,7 +83,7 @@ Public Class FormPageOrder
             ' between items. Each swap gives the partner row the PageName and Order of the slot it
             ' sits in; the swaps repeat until this slot's row has its own. This relies on page names
             ' being unique. The GUID comparison is case-sensitive.
-            If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
+            If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
                 ' Plugin: Page select
                 Do While dataRow1("PageName") <> ListViewPages.Items(i).Text
                     ' The order of the page changed => swap the two pages
@@ -127,7 +127,7 @@ Public Class FormPageOrder
         If i > 0 Then
             ' In page-select mode the page name column stays put. Only the Text 1 cell and the row
             ' in Tag swap with the neighbour, and the selection follows them to i - 1.
-            If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
+            If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
                 ' Plugin: Page select
                 Dim itemBuf As String = item.SubItems(1).Text
                 Dim dataRowBuf As DataRow = CType(item.Tag, DataRow)
@@ -155,7 +155,7 @@ Public Class FormPageOrder
     Private Sub MovePluginDown(ByVal item As ListViewItem)
         Dim i As Integer = item.Index
         If i < ListViewPages.Items.Count - 1 Then
-            If m_PluginGuid = "{C5A51777-B837-447d-8947-FAF3FF9D570B}" Then
+            If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
                 ' Plugin: Page select
                 Dim itemBuf As String = item.SubItems(1).Text
                 Dim dataRowBuf As DataRow = CType(item.Tag, DataRow)

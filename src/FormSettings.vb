@@ -460,7 +460,7 @@ Public Class FormSettings
                     SaveConfig()
 
                     'Check if AnquetsPlugin emulate a ChildMode
-                    datarw = m_CHomeConfig.DataTablePlugins.Select("((NOT Disabled) OR (Disabled IS NULL)) AND (Visible) AND (GUID='{3255042D-AE66-4cf7-AD1D-718C3004DBE9}')", "PluginName", DataViewRowState.OriginalRows)
+                    datarw = m_CHomeConfig.DataTablePlugins.Select("((NOT Disabled) OR (Disabled IS NULL)) AND (Visible) AND (GUID='" & CHomeConfig.GUID_CTESTUIPLUGIN_PLUGIN & "')", "PluginName", DataViewRowState.OriginalRows)
                     ' A reboot is offered only for this case. Otherwise the shell is notified
                     ' through SHOnPluginDataChange and no reboot is needed.
                     If (datarw.Length > 0) Or m_LoadedFromXml Then
@@ -472,7 +472,7 @@ Public Class FormSettings
                         End If
                     Else
                         'Emulate PSCM_VISIBILITYCHANGED for the main menu
-                        pluginGuid = New Guid("{E9267CAB-02EE-4f37-8216-6BF6A8FF5A71}")
+                        pluginGuid = New Guid(CHomeConfig.GUID_CHOME)
                         Win32API.SHOnPluginDataChange(pluginGuid)
                         m_MustReboot = False
                     End If
@@ -523,7 +523,7 @@ Public Class FormSettings
                 ' block. It is Customizable, so it can later be customized or deleted.
                 datarw = m_CHomeConfig.DataTablePlugins.NewRow()
                 datarw("PluginName") = sName
-                datarw("GUID") = "{C5A51777-B837-447d-8947-FAF3FF9D570B}"
+                datarw("GUID") = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN
                 datarw("Visible") = False
                 datarw("Disabled") = False
                 datarw("Customizable") = True
