@@ -240,16 +240,16 @@ Public Class FormCustomize
         ' does, no dialog is shown.
         If Me.TextBoxActionUrl.Focused Then
             targetBox = Me.TextBoxActionUrl
-            filter = "All files (*.*)|*.*"
+            filter = Commun.FILTER_ALL
         ElseIf Me.TextBoxSoftkey2Url.Focused Then
             targetBox = Me.TextBoxSoftkey2Url
-            filter = "All files (*.*)|*.*"
+            filter = Commun.FILTER_ALL
         ElseIf Me.TextBoxPluginIcons.Focused Then
             targetBox = Me.TextBoxPluginIcons
-            filter = "Images files|*.jpg;*.jpeg;*.gif;*.ico;*.png;*.bmp"
+            filter = Commun.FILTER_IMAGES
         ElseIf Me.TextBoxPicture.Focused Then
             targetBox = Me.TextBoxPicture
-            filter = "Images files|*.jpg;*.jpeg;*.gif;*.ico;*.png;*.bmp"
+            filter = Commun.FILTER_IMAGES
         Else
             targetBox = Nothing
         End If
@@ -644,7 +644,7 @@ Public Class FormCustomize
                 .Owner = Me
                 .Title = "Select a picture"
                 .InitialDirectory = Commun.PicturesFolder
-                .Filter = "Images files|*.jpg;*.jpeg;*.gif;*.ico;*.png;*.bmp"
+                .Filter = Commun.FILTER_IMAGES
                 .SortOrder = Microsoft.WindowsMobile.Forms.SortOrder.NameDescending
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     pictureFileName = .FileName
@@ -704,7 +704,7 @@ Public Class FormCustomize
                 .Owner = Me
                 .Title = "Select a picture"
                 .InitialDirectory = Commun.PicturesFolder
-                .Filter = "Images files|*.jpg;*.jpeg;*.gif;*.ico;*.png;*.bmp"
+                .Filter = Commun.FILTER_IMAGES
                 .SortOrder = Microsoft.WindowsMobile.Forms.SortOrder.NameDescending
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     pictureFileName = .FileName
@@ -764,7 +764,7 @@ Public Class FormCustomize
                 dlgp.Owner = Me
                 dlgp.Title = "Select a picture"
                 dlgp.InitialDirectory = Commun.PicturesFolder
-                dlgp.Filter = "Images files|*.jpg;*.jpeg;*.gif;*.ico;*.png;*.bmp"
+                dlgp.Filter = Commun.FILTER_IMAGES
                 dlgp.SortOrder = Microsoft.WindowsMobile.Forms.SortOrder.NameDescending
                 If dlgp.ShowDialog = Windows.Forms.DialogResult.OK Then
                     pictureFileName = dlgp.FileName
