@@ -155,8 +155,8 @@ Public Class FormFileList
     End Sub
 
     Private Sub ListViewFileList_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ListViewFileList.KeyPress
-        ' Character 13 is Enter, which confirms like OK.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter confirms like OK.
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' we don't want listview to receive this key (to avoid sound...)
             MenuItemOK_Click(Nothing, Nothing)
             e.Handled = True

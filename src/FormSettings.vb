@@ -220,9 +220,9 @@ Public Class FormSettings
 
     Private Sub ListViewPlugins_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles ListViewPlugins.KeyPress
         Select Case Asc(e.KeyChar)
-            ' 13 is Enter, which opens Customize for the selected plugin. Handled stops the list
-            ' from processing the key further.
-            Case 13
+            ' Enter opens Customize for the selected plugin. Handled stops the list from processing
+            ' the key further.
+            Case Keys.Enter
                 CustomizePlugin()
                 e.Handled = True
         End Select
