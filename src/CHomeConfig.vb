@@ -98,7 +98,6 @@ Public Class CHomeConfig
             Dim PluginString As String
             Dim PluginRow As DataRow
             Dim PageRow As DataRow
-            Dim PluginName As String
             Dim PluginGuid As String
             Dim PluginIndex As Integer
             Dim PageIndex As Integer
@@ -106,7 +105,6 @@ Public Class CHomeConfig
             Dim Pages() As String
             Dim OrderedPages() As String
             Dim PagesString As String
-            Dim PageName As String
             Dim PageGuid As String
 
             Dim regPageKey As Microsoft.Win32.RegistryKey
@@ -367,7 +365,6 @@ Public Class CHomeConfig
             Dim PluginRow As DataRow
             Dim PageRows() As DataRow
             Dim PagesString As String
-            Dim PageRow As DataRow
             Dim PluginRows() As DataRow
             Dim regPageKey As Microsoft.Win32.RegistryKey
             Dim regPluginKey As Microsoft.Win32.RegistryKey
