@@ -108,7 +108,7 @@ Public Class CHomeConfig
             Dim PageGuid As String
 
             Dim regPageKey As Microsoft.Win32.RegistryKey
-            Dim regPageSecKey As Microsoft.Win32.RegistryKey
+            Dim regPluginKey As Microsoft.Win32.RegistryKey
 
             Try
                 'Load plugin sequence
@@ -125,11 +125,11 @@ Public Class CHomeConfig
                 If Not Plugins Is Nothing Then
                     For PluginIndex = 0 To Plugins.Length - 1
                         'load plugin key
-                        regPageSecKey = regPluginsKey.OpenSubKey(Plugins(PluginIndex), False)
-                        If Not regPageSecKey Is Nothing Then
+                        regPluginKey = regPluginsKey.OpenSubKey(Plugins(PluginIndex), False)
+                        If Not regPluginKey Is Nothing Then
                             Try
 
-                                PluginGuid = regPageSecKey.GetValue("GUID", "")
+                                PluginGuid = regPluginKey.GetValue("GUID", "")
                                 If PluginGuid.Length > 0 Then
                                     PluginRow = DataTablePlugins.NewRow()
                                     PluginRow.Item("PluginName") = Plugins(PluginIndex)
@@ -157,8 +157,8 @@ Public Class CHomeConfig
                                     If (m_Edition = CHomeEdition.Neo) And (PluginGuid = GUID_CWELCOMECENTER_PLUGIN) Then
                                         rk = regPluginsSecKey.OpenSubKey(Plugins(PluginIndex), False)
                                         If Not rk Is Nothing Then
-                                            regPageSecKey.Close()
-                                            regPageSecKey = rk
+                                            regPluginKey.Close()
+                                            regPluginKey = rk
                                         End If
                                     End If
 
@@ -166,7 +166,7 @@ Public Class CHomeConfig
                                     Dim IsDisabled As Long
                                     ' A missing value reads as -1. Values outside -1..1 leave the
                                     ' column at its default.
-                                    IsDisabled = CLng(regPageSecKey.GetValue("Disabled", -1))
+                                    IsDisabled = CLng(regPluginKey.GetValue("Disabled", -1))
                                     If (IsDisabled >= -1) And (IsDisabled <= 1) Then
                                         Select Case IsDisabled
                                             Case -1
@@ -189,7 +189,7 @@ Public Class CHomeConfig
                                     'same for DisablePageCounter (CWC)
                                     Dim IsPageCounterDisabled As Long
                                     ' DisablePageCounter follows the same -1/0/1 rule as Disabled.
-                                    IsPageCounterDisabled = CLng(regPageSecKey.GetValue("DisablePageCounter", -1))
+                                    IsPageCounterDisabled = CLng(regPluginKey.GetValue("DisablePageCounter", -1))
                                     If (IsPageCounterDisabled >= -1) And (IsPageCounterDisabled <= 1) Then
                                         Select Case IsPageCounterDisabled
                                             Case -1
@@ -207,12 +207,12 @@ Public Class CHomeConfig
                                     End If
 
                                     'Collapsed title may be null
-                                    PluginRow.Item("CollapsedTitle") = regPageSecKey.GetValue("CONDENSEDTITLE", DBNull.Value)
+                                    PluginRow.Item("CollapsedTitle") = regPluginKey.GetValue("CONDENSEDTITLE", DBNull.Value)
 
                                     'Load Icon path and name, may be null (Win Mobile)
-                                    PluginRow.Item("IconPaths") = regPageSecKey.GetValue("ICONPATHS", DBNull.Value)
+                                    PluginRow.Item("IconPaths") = regPluginKey.GetValue("ICONPATHS", DBNull.Value)
 
-                                    PluginRow.Item("LocName") = regPageSecKey.GetValue("LocName", DBNull.Value)
+                                    PluginRow.Item("LocName") = regPluginKey.GetValue("LocName", DBNull.Value)
 
                                     DataTablePlugins.Rows.Add(PluginRow)
 
@@ -222,14 +222,14 @@ Public Class CHomeConfig
                                     If CType(PluginRow.Item("Customizable"), Boolean) Then
 
                                         'load page sequence and hidden page list
-                                        PagesString = regPageSecKey.GetValue("Pages", "")
+                                        PagesString = regPluginKey.GetValue("Pages", "")
                                         'remove last ";" if exists
                                         If (PagesString.Length > 0) AndAlso (PagesString.Substring(PagesString.Length - 1, 1) = ";") Then
                                             PagesString = PagesString.Substring(0, PagesString.Length - 1)
                                         End If
                                         OrderedPages = Split(PagesString, ";")
 
-                                        Pages = regPageSecKey.GetSubKeyNames
+                                        Pages = regPluginKey.GetSubKeyNames
 
                                         'CWC (special case) we order the pages by name
                                         If (PluginGuid = GUID_CWELCOMECENTER_PLUGIN) Then
@@ -242,7 +242,7 @@ Public Class CHomeConfig
                                             For PageIndex = 0 To Pages.Length - 1
 
                                                 'load page key
-                                                regPageKey = regPageSecKey.OpenSubKey(Pages(PageIndex), False)
+                                                regPageKey = regPluginKey.OpenSubKey(Pages(PageIndex), False)
                                                 If Not regPageKey Is Nothing Then
                                                     Try
                                                         PageGuid = regPageKey.GetValue("GUID", "")
@@ -307,7 +307,7 @@ Public Class CHomeConfig
                                 MessageBox.Show("Error while loading from the registry" & ControlChars.CrLf & ex.Message & ControlChars.CrLf & ex.StackTrace, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                             End Try
 
-                            regPageSecKey.Close()
+                            regPluginKey.Close()
                         End If
                     Next
                 End If
