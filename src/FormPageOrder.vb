@@ -112,17 +112,17 @@ Public Class FormPageOrder
 
     Private Sub MenuItemMoveUp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemMoveUp.Click
         If ListViewPages.SelectedIndices.Count > 0 Then
-            Call MovePluginUp(ListViewPages.Items(ListViewPages.SelectedIndices(0)))
+            Call MovePageUp(ListViewPages.Items(ListViewPages.SelectedIndices(0)))
         End If
     End Sub
 
     Private Sub MenuItemMoveDown_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItemMoveDown.Click
         If ListViewPages.SelectedIndices.Count > 0 Then
-            Call MovePluginDown(ListViewPages.Items(ListViewPages.SelectedIndices(0)))
+            Call MovePageDown(ListViewPages.Items(ListViewPages.SelectedIndices(0)))
         End If
     End Sub
 
-    Private Sub MovePluginUp(ByVal item As ListViewItem)
+    Private Sub MovePageUp(ByVal item As ListViewItem)
         Dim i As Integer = item.Index
         If i > 0 Then
             ' In page-select mode the page name column stays put. Only the Text 1 cell and the row
@@ -152,7 +152,7 @@ Public Class FormPageOrder
         End If
     End Sub
 
-    Private Sub MovePluginDown(ByVal item As ListViewItem)
+    Private Sub MovePageDown(ByVal item As ListViewItem)
         Dim i As Integer = item.Index
         If i < ListViewPages.Items.Count - 1 Then
             If m_PluginGuid = CHomeConfig.GUID_CWELCOMECENTER_PLUGIN Then
