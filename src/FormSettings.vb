@@ -367,20 +367,20 @@ Public Class FormSettings
     Private Sub MovePluginUp(ByVal item As ListViewItem)
         Dim iItem As Int32
         Dim iOrder As Int32
-        Dim isMode As Boolean
+        Dim isSameBlock As Boolean
 
         iItem = item.Index
         If iItem > 0 Then
             ' Moving never crosses the boundary between the visible and hidden blocks. The
             ' neighbour must be grey when the item is grey, and non-grey when it is not.
             If (item.ForeColor.ToArgb = SystemColors.GrayText.ToArgb) Then
-                isMode = (ListViewPlugins.Items(iItem - 1).ForeColor.ToArgb = SystemColors.GrayText.ToArgb)
+                isSameBlock = (ListViewPlugins.Items(iItem - 1).ForeColor.ToArgb = SystemColors.GrayText.ToArgb)
             Else
-                isMode = (ListViewPlugins.Items(iItem - 1).ForeColor.ToArgb = Color.Red.ToArgb) Or _
+                isSameBlock = (ListViewPlugins.Items(iItem - 1).ForeColor.ToArgb = Color.Red.ToArgb) Or _
                      (ListViewPlugins.Items(iItem - 1).ForeColor.ToArgb = SystemColors.WindowText.ToArgb)
             End If
 
-            If isMode Then
+            If isSameBlock Then
                 'Exchange order
                 iOrder = CType(item.Tag, DataRow).Item("Order")
                 CType(item.Tag, DataRow).Item("Order") = CType(ListViewPlugins.Items(iItem - 1).Tag, DataRow).Item("Order")
@@ -401,18 +401,18 @@ Public Class FormSettings
     Private Sub MovePluginDown(ByVal item As ListViewItem)
         Dim iItem As Int32
         Dim iOrder As Int32
-        Dim isMode As Boolean
+        Dim isSameBlock As Boolean
 
         iItem = item.Index
         If iItem < ListViewPlugins.Items.Count - 1 Then
             If (item.ForeColor.ToArgb = SystemColors.GrayText.ToArgb) Then
-                isMode = (ListViewPlugins.Items(iItem + 1).ForeColor.ToArgb = SystemColors.GrayText.ToArgb)
+                isSameBlock = (ListViewPlugins.Items(iItem + 1).ForeColor.ToArgb = SystemColors.GrayText.ToArgb)
             Else
-                isMode = (ListViewPlugins.Items(iItem + 1).ForeColor.ToArgb = Color.Red.ToArgb) Or _
+                isSameBlock = (ListViewPlugins.Items(iItem + 1).ForeColor.ToArgb = Color.Red.ToArgb) Or _
                          (ListViewPlugins.Items(iItem + 1).ForeColor.ToArgb = SystemColors.WindowText.ToArgb)
             End If
 
-            If isMode Then
+            If isSameBlock Then
                 'Exchange order
                 iOrder = CType(item.Tag, DataRow).Item("Order")
                 CType(item.Tag, DataRow).Item("Order") = CType(ListViewPlugins.Items(iItem + 1).Tag, DataRow).Item("Order")
