@@ -1,7 +1,7 @@
 Public Class FormAbout
 
 
-    Private Sub FormAbout_Landscape_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.LabelVersion.Text = "version " & System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString()
     End Sub
 
