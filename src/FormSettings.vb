@@ -5,7 +5,7 @@ Imports System.Runtime.InteropServices
 
 Public Class FormSettings
 
-#Region "Augment"
+#Region "Instance variables"
 
     Private m_CHomeConfig As New CHomeConfig
     Private m_MustReboot As Boolean = False
