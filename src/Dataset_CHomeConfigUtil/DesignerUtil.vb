@@ -6,13 +6,13 @@ Namespace Dataset_CHomeConfigUtil
 Public Class DesignerUtil
     Public Shared Function IsDesignTime() As Boolean
 
-        Dim runningFromVS As Assembly = GetType(Integer).Assembly
+        Dim coreLibrary As Assembly = GetType(Integer).Assembly
 
-        If runningFromVS IsNot Nothing Then
+        If coreLibrary IsNot Nothing Then
 
             ' FullName ends with the core library's public key token, and ToUpper makes the hex
             ' match case-insensitive.
-            If runningFromVS.FullName.ToUpper.EndsWith("B77A5C561934E089") Then
+            If coreLibrary.FullName.ToUpper.EndsWith("B77A5C561934E089") Then
 
                 Return True
 
@@ -29,11 +29,11 @@ Public Class DesignerUtil
     ''' </summary>
     Public Shared Function IsRunTime() As Boolean
 
-        Dim runningFromVS As Assembly = GetType(Integer).Assembly
+        Dim coreLibrary As Assembly = GetType(Integer).Assembly
 
-        If runningFromVS IsNot Nothing Then
+        If coreLibrary IsNot Nothing Then
 
-            If runningFromVS.FullName.ToUpper.EndsWith("969DB8053D3322AC") Then
+            If coreLibrary.FullName.ToUpper.EndsWith("969DB8053D3322AC") Then
 
                 Return True
 
